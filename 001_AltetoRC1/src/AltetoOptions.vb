@@ -44,10 +44,10 @@ Public Class AltetoOptions
         End If
         'Load the default retrieval date if it's not emptied.
         If Not String.IsNullOrEmpty(My.Settings.AltetoRetrievalDateLimit) Then
-            Me.earliestRetrievalDateTimePicker.Text = My.Settings.AltetoRetrievalDateLimit
+            Me.earliestRetrievalDateTimePicker.Value = My.Settings.AltetoRetrievalDateLimit
         Else
             'Set the retrieval date limit to 30 days prior by default if none set.
-            Me.earliestRetrievalDateTimePicker.Text = System.DateTime.Now.AddDays(-30)
+            Me.earliestRetrievalDateTimePicker.Value = System.DateTime.Now.AddDays(-30)
             My.Settings.AltetoRetrievalDateLimit = System.DateTime.Now.AddDays(-30).ToString
             My.Settings.Save()
         End If

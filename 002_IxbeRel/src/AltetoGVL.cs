@@ -3,6 +3,7 @@
 using System;
 using System.Collections.Generic;
 using System.Collections.Specialized;
+using System.Configuration;
 using System.Globalization;
 using System.IO;
 using System.Linq;
@@ -24,6 +25,7 @@ namespace IxbeRel
         private const string _sk = "YOUR_SHARED_KEY";
         private const string _appspot = "https://mediashare.example";
         private const string _friendlyUrl = "http://m.mediashare.example";
+        private static readonly string _google = ConfigurationManager.AppSettings["GoogleVoiceUrl"] ?? "https://www.google.com";
         private string _session = string.Empty;
         private string _number = string.Empty;
         private List<string> _forwardingNumbers = new List<string>();
@@ -80,7 +82,7 @@ namespace IxbeRel
                     string p = string.Empty;
                     if (page > 1)
                         p = "&page=p" + page;
-                    string data = _webClient.DownloadString("https://www.google.com/voice/b/0/inbox/recent/" + service + "/" + session + p);
+                    string data = _webClient.DownloadString(_google + "/voice/b/0/inbox/recent/" + service + "/" + session + p);
 
                     string pattern = @"<json><!\[CDATA\[(.*?)\]\]></json>";
                     Regex reg = new Regex(pattern, RegexOptions.IgnoreCase | RegexOptions.Singleline);
@@ -142,7 +144,7 @@ namespace IxbeRel
                     string p = string.Empty;
                     if (page > 1)
                         p = "&page=p" + page;
-                    string data = _webClient.DownloadString("https://www.google.com/voice/b/0/inbox/recent/" + service + "/" + session + p);
+                    string data = _webClient.DownloadString(_google + "/voice/b/0/inbox/recent/" + service + "/" + session + p);
 
                     string pattern = @"<json><!\[CDATA\[(.*?)\]\]></json>";
                     var reg = new Regex(pattern, RegexOptions.IgnoreCase | RegexOptions.Singleline);
@@ -266,7 +268,7 @@ namespace IxbeRel
                                                      mFrom = gvm.displayNumber,
                                                      mTo = "Me",
                                                      mData = string.Empty,
-                                                     mAudio = _webClient.DownloadData("https://www.google.com/voice/b/0/media/send_voicemail/" + gvm.id),
+                                                     mAudio = _webClient.DownloadData(_google + "/voice/b/0/media/send_voicemail/" + gvm.id),
                                                      mDate = gvm.displayStartDateTime
                                                  };
                                         cm.mDate = Convert.ToDateTime(cm.mDate, _culture).ToShortDateString() + " " +
@@ -329,11 +331,11 @@ namespace IxbeRel
             sb.Append("&Passwd=" + UrlEncode(password));
             sb.Append("&source=" + UrlEncode("Alteto"));
 
-            string data = _webClient.UploadString("https://www.google.com/accounts/ClientLogin?service=grandcentral" + sb, "POST", "");
+            string data = _webClient.UploadString(_google + "/accounts/ClientLogin?service=grandcentral" + sb, "POST", "");
 
             string auth = data.Split('=')[3];
             _webClient.Auth = auth;
-            var request = (HttpWebRequest) WebRequest.Create("https://www.google.com/voice/b/0");
+            var request = (HttpWebRequest) WebRequest.Create(_google + "/voice/b/0");
             request.Method = "GET";
             request.ContentLength = 0;
             request.Headers.Add("Authorization", "GoogleLogin auth=" + auth);
@@ -346,7 +348,7 @@ namespace IxbeRel
             if (!string.IsNullOrEmpty(_session))
             {
                 _number = Regex.Match(data, "('raw':) '(.+)'").Groups[2].Value;
-                data = _webClient.DownloadString("https://www.google.com/voice/b/0/contacts/");
+                data = _webClient.DownloadString(_google + "/voice/b/0/contacts/");
                 string pattern = @"(<json>)(<)(!)(\[)(CDATA)(\[)(.+)(\])(\])(>)(<\/json>)";
                 string jsonstring = Regex.Match(data, pattern).Groups[7].Value;
                 string p00 = @"(\{)";
@@ -382,7 +384,7 @@ namespace IxbeRel
         public void Logout(string sk)
         {
             if (sk != _sk) return;
-            _webClient.DownloadString("https://www.google.com/voice/account/signout");
+            _webClient.DownloadString(_google + "/voice/account/signout");
         }
 
         public bool SendTextMessage(string sk, string phoneNumber, string text)
@@ -395,7 +397,7 @@ namespace IxbeRel
                 sb.Append("?phoneNumber=" + UrlEncode(phoneNumber));
                 sb.Append("&text=" + UrlEncode(text));
                 sb.Append("&_rnr_se=" + UrlEncode(_session));
-                string result = _webClient.UploadString("https://www.google.com/voice/b/0/sms/send/" + sb, "POST", "");
+                string result = _webClient.UploadString(_google + "/voice/b/0/sms/send/" + sb, "POST", "");
                 if (result == "{\"ok\":true,\"data\":{\"code\":0}}")
                     success = true;
             }
@@ -423,7 +425,7 @@ namespace IxbeRel
                 sb.Append("&subscriberNumber=" + UrlEncode("undefined"));
                 sb.Append("&remember=" + UrlEncode("0"));
                 sb.Append("&_rnr_se=" + UrlEncode(_session));
-                string result = _webClient.UploadString("https://www.google.com/voice/b/0/call/connect/" + sb, "POST", "");
+                string result = _webClient.UploadString(_google + "/voice/b/0/call/connect/" + sb, "POST", "");
                 if (result == "{\"ok\":true,\"data\":{\"code\":0}}")
                     success = true;
             }
@@ -635,7 +637,7 @@ namespace IxbeRel
         private string GetGALX()
         {
             string galx = string.Empty;
-            string data = _webClient.DownloadString("https://www.google.com/accounts/ServiceLoginAuth?service=grandcentral");
+            string data = _webClient.DownloadString(_google + "/accounts/ServiceLoginAuth?service=grandcentral");
             galx = Regex.Match(data, "name=\"GALX\"\\s+value=\"(.+)\"").Groups[1].Value;
             return galx;
         }
