@@ -19,7 +19,7 @@ Public Class AltetoBroadcastController
     Public Function BroadcastAlteto(_altetoRecipients As List(Of AltetoContact), _altetoAttachments As List(Of AltetoAttachment), _textMessage As String, sendConferenceInvite As Boolean) As Boolean
         _sendConferenceInvite = sendConferenceInvite
         Dim broadcastSuccess As Boolean = False
-        Dim canBroadcast As Boolean = _gvl.Login("YOUR_GVL_ACCOUNT_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
+        Dim canBroadcast As Boolean = _gvl.Login("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
         If (canBroadcast = True) Then
             altetoRecipients = _altetoRecipients
             altetoAttachFiles = _altetoAttachments
@@ -94,7 +94,7 @@ Public Class AltetoBroadcastController
                 Next
                 textRecpientPhoneNumbers = stringBuilder.ToString().TrimEnd(","c)
                 Try
-                    _gvl.SendTextMessage("YOUR_GVL_ACCOUNT_KEY", textRecpientPhoneNumbers, _textMessage)
+                    _gvl.SendTextMessage("YOUR_SHARED_KEY", textRecpientPhoneNumbers, _textMessage)
                     succeeded = True
                 Catch e As Exception
                     ' A failed batch is reported and skipped, and later batches are still sent.
@@ -122,7 +122,7 @@ Public Class AltetoBroadcastController
             Next
         End If
         Try
-            altetoAttachFilesURL = _gvl.UploadFiles("YOUR_GVL_ACCOUNT_KEY", My.Settings.AltetoGVUsername, altetoMACAddress, attachedAltetoFiles)
+            altetoAttachFilesURL = _gvl.UploadFiles("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, altetoMACAddress, attachedAltetoFiles)
             succeeded = True
         Catch e As Exception
             MsgBox("There was an error broadcasting files. Please attempt to broadcast again to ensure file delivery.", , "File broadcast failed")

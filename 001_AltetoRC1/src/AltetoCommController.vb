@@ -21,11 +21,11 @@ Public Class AltetoCommController
     ''' </summary>
     Public Function CallContact(phoneNumber As String, forwardingNumber As String) As Boolean
         Dim succeeded As Boolean = False
-        Dim canSend As Boolean = _gvl.Login("YOUR_GVL_ACCOUNT_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
+        Dim canSend As Boolean = _gvl.Login("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
         If (canSend = True) Then
             Dim formattedPhoneNumber As String = FormatPhoneNumbers(phoneNumber)
             Try
-                canSend = _gvl.StartCall("YOUR_GVL_ACCOUNT_KEY", phoneNumber, forwardingNumber)
+                canSend = _gvl.StartCall("YOUR_SHARED_KEY", phoneNumber, forwardingNumber)
                 If (canSend = True) Then
                     succeeded = True
                 End If
@@ -45,13 +45,13 @@ Public Class AltetoCommController
     ''' </summary>
     Public Function TextContact(phonenumber As String, textMessage As String) As Boolean
         Dim succeeded As Boolean = False
-        Dim canSend As Boolean = _gvl.Login("YOUR_GVL_ACCOUNT_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
+        Dim canSend As Boolean = _gvl.Login("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
         If (canSend = True) Then
             Dim formattedPhoneNumber As String = FormatPhoneNumbers(phonenumber)
             Try
                 ' Success here follows the library call's return value, not just the absence of an
                 ' exception.
-                canSend = _gvl.SendTextMessage("YOUR_GVL_ACCOUNT_KEY", phonenumber, textMessage)
+                canSend = _gvl.SendTextMessage("YOUR_SHARED_KEY", phonenumber, textMessage)
                 If (canSend = True) Then
                     succeeded = True
                 End If
@@ -74,7 +74,7 @@ Public Class AltetoCommController
         Dim listAttachedAltetoFiles As List(Of IxbeRel.AltetoFile) = New List(Of IxbeRel.AltetoFile)
         listAttachedAltetoFiles.Add(attachedAltetoFile)
         Try
-            fileURL = _gvl.UploadFiles("YOUR_GVL_ACCOUNT_KEY", My.Settings.AltetoGVUsername, altetoMACAddress, listAttachedAltetoFiles)
+            fileURL = _gvl.UploadFiles("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, altetoMACAddress, listAttachedAltetoFiles)
         Catch e As Exception
             MsgBox("There was an error uploading your text file. Please attempt to text again to ensure file delivery.", , "File upload failed")
         End Try
@@ -83,7 +83,7 @@ Public Class AltetoCommController
 
     Public Function SendGroupText(_altetoRecipients As List(Of AltetoContact), _altetoAttachments As List(Of AltetoAttachment), _textMessage As String) As Boolean
         Dim broadcastSuccess As Boolean = False
-        Dim canBroadcast As Boolean = _gvl.Login("YOUR_GVL_ACCOUNT_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
+        Dim canBroadcast As Boolean = _gvl.Login("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
         If (canBroadcast = True) Then
             altetoRecipients = _altetoRecipients
             altetoAttachFiles = _altetoAttachments
@@ -129,7 +129,7 @@ Public Class AltetoCommController
                 Next
                 textRecpientPhoneNumbers = stringBuilder.ToString().TrimEnd(","c)
                 Try
-                    _gvl.SendTextMessage("YOUR_GVL_ACCOUNT_KEY", textRecpientPhoneNumbers, _textMessage)
+                    _gvl.SendTextMessage("YOUR_SHARED_KEY", textRecpientPhoneNumbers, _textMessage)
                     succeeded = True
                 Catch e As Exception
                     ' A failed batch is reported and skipped, and the remaining batches still go
@@ -156,7 +156,7 @@ Public Class AltetoCommController
             attachedAltetoFiles.Add(altetoFileGVL)
         Next
         Try
-            altetoAttachFilesURL = _gvl.UploadFiles("YOUR_GVL_ACCOUNT_KEY", My.Settings.AltetoGVUsername, altetoMACAddress, attachedAltetoFiles)
+            altetoAttachFilesURL = _gvl.UploadFiles("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, altetoMACAddress, attachedAltetoFiles)
             succeeded = True
         Catch e As Exception
             MsgBox("There was an error uploading your group text files. Please attempt to broadcast again to ensure file delivery.", , "File broadcast failed")

@@ -35,9 +35,9 @@ Public Class AltetoController
     Private Shared Sub GetAllMessages()
         Try
             Dim gvClient As New AltetoGVL()
-            gvClient.Login("demouser", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
-            gvMessageIds = gvClient.GetMessageIds("demouser", Convert.ToDateTime(My.Settings.AltetoRetrievalDateLimit))
-            altetoMessages = gvClient.GetMessages("demouser", gvMessageIds)
+            gvClient.Login("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
+            gvMessageIds = gvClient.GetMessageIds("YOUR_SHARED_KEY", Convert.ToDateTime(My.Settings.AltetoRetrievalDateLimit))
+            altetoMessages = gvClient.GetMessages("YOUR_SHARED_KEY", gvMessageIds)
 
             For Each obj In altetoMessages
                 ' Audio is saved under the message id, so each voicemail is written only once.
@@ -61,8 +61,8 @@ Public Class AltetoController
     Private Shared Sub GetIncrementalMessages()
         Try
             Dim gvClient As New AltetoGVL()
-            gvClient.Login("demouser", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
-            Dim messages = gvClient.GetMessages("demouser", incrementalMessageIds)
+            gvClient.Login("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
+            Dim messages = gvClient.GetMessages("YOUR_SHARED_KEY", incrementalMessageIds)
 
             Dim greenlitMessages = New List(Of AltetoMessage)
             For Each obj In messages
@@ -105,8 +105,8 @@ Public Class AltetoController
         incrementalMessageIds.Clear()
 
         Dim gvClient As New AltetoGVL()
-        gvClient.Login("demouser", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
-        Dim modifiedMessageIds As List(Of String) = gvClient.GetMessageIds("demouser", Now.AddHours(-24))
+        gvClient.Login("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword)
+        Dim modifiedMessageIds As List(Of String) = gvClient.GetMessageIds("YOUR_SHARED_KEY", Now.AddHours(-24))
 
         ' DefaultIfEmpty adds a single "" when no id is new, and the next line strips it. For
         ' example, recent {a,b,c} with known {a,b} adds only c.

@@ -54,7 +54,7 @@ Public Class AltetoOptions
         'Load the forwarding number values if possible
         If Not String.IsNullOrEmpty(My.Settings.AltetoGVUsername) And Not String.IsNullOrEmpty(My.Settings.AltetoGVPassword) Then
             Dim GVlogin As New AltetoGVL
-            If GVlogin.Login("YOUR_LIBRARY_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword) Then
+            If GVlogin.Login("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword) Then
                 'Assume that the first number in the list is the default one and set the value appropriately.
                 Me.GVNumberTextBox.Text = GVlogin.Number
                 Me.ForwardingNumberComboBox.DataSource = GVlogin.ForwardingNumbers
@@ -87,7 +87,7 @@ Public Class AltetoOptions
         'Should validate and establish a session.
         Try
             Dim GVlogin As New AltetoGVL
-            If GVlogin.Login("YOUR_LIBRARY_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword) Then
+            If GVlogin.Login("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword) Then
                 Me.GVNumberTextBox.Text = GVlogin.Number
                 My.Settings.AltetoGoogleVoiceNumber = GVlogin.Number
                 Me.ForwardingNumberComboBox.DataSource = GVlogin.ForwardingNumbers
@@ -112,8 +112,8 @@ Public Class AltetoOptions
         If My.Settings.AltetoEULAAccepted Then
             Try
                 Dim altetoGVObject = New AltetoGVL
-                If altetoGVObject.Login("YOUR_LIBRARY_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword) Then
-                    If altetoGVObject.Register("YOUR_LIBRARY_KEY", My.Settings.AltetoGVUsername, altetoMACAddress, "") Then
+                If altetoGVObject.Login("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword) Then
+                    If altetoGVObject.Register("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, altetoMACAddress, "") Then
                         'Registration successful: set the trail started flag to true.
                         My.Settings.AltetoTrialStarted = True
                         My.Settings.Save()
@@ -145,8 +145,8 @@ Public Class AltetoOptions
             Try
                 If Not String.IsNullOrEmpty(Me.RegistrationTextBox.Text.Trim) Then
                     Dim altetoGVObject = New AltetoGVL
-                    If altetoGVObject.Login("YOUR_LIBRARY_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword) Then
-                        If altetoGVObject.Register("YOUR_LIBRARY_KEY", My.Settings.AltetoGVUsername, altetoMACAddress, Me.RegistrationTextBox.Text) Then
+                    If altetoGVObject.Login("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, My.Settings.AltetoGVPassword) Then
+                        If altetoGVObject.Register("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, altetoMACAddress, Me.RegistrationTextBox.Text) Then
                             'Registration successful: save the registration key.
                             My.Settings.AltetoRegistrationKey = Me.RegistrationTextBox.Text
                             My.Settings.Save()

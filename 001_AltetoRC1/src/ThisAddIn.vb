@@ -21,7 +21,7 @@ Public Class ThisAddIn
 
         'AltetoOptions asks for a restart once the account changes, so the account is read only here.
         If Not String.IsNullOrEmpty(My.Settings.AltetoGVUsername) And Not String.IsNullOrEmpty(My.Settings.AltetoGVPassword) Then
-            Dim altetoController As Object = AltetoController._altetoController
+            Dim messagesController As Object = AltetoController._altetoController
         End If
     End Sub
 
