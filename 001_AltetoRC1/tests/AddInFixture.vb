@@ -73,6 +73,43 @@ Public Class AddInFixture
         Return captions
     End Function
 
+    ''' <summary>Answers a file dialog: types the file name and clicks Open or Save.</summary>
+    Public Shared Function ChooseFile(fileName As String) As Action(Of Form)
+        Return Sub(dialog)
+                   dialog.Controls.OfType(Of ComboBox)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = fileName
+                   dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>Answers the names dialog: picks the entries and clicks OK.</summary>
+    Public Shared Function PickNames(ParamArray names() As String) As Action(Of Form)
+        Return Sub(dialog)
+                   Dim list As ListBox = dialog.Controls.OfType(Of ListBox)().Single()
+                   For Each name As String In names
+                       list.SelectedItems.Add(name)
+                   Next
+                   dialog.Controls.OfType(Of Button)().Single().PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>The rows a grid shows, and the list that shows them.</summary>
+    Public Shared Function Rows(grid As DevExpress.XtraGrid.GridControl) As List(Of Object)
+        Dim view As DevExpress.XtraGrid.Views.Grid.GridView = grid.MainView
+        Dim list As ListView = grid.Controls(0)
+        Return Enumerable.Range(0, list.Items.Count).Select(Function(i) view.GetRow(i)).ToList()
+    End Function
+
+    ''' <summary>Selects the grid's rows as a click and ctrl-clicks would.</summary>
+    Public Shared Sub SelectRows(grid As DevExpress.XtraGrid.GridControl, ParamArray rowHandles() As Integer)
+        Dim list As ListView = grid.Controls(0)
+        list.SelectedItems.Clear()
+        For Each rowHandle As Integer In rowHandles
+            list.Items(rowHandle).Focused = True
+            list.Items(rowHandle).Selected = True
+        Next
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Lets the windows handle what they were sent, for about the given time.</summary>
     Public Shared Sub Pump(Optional milliseconds As Integer = 200)
         Dim until As Date = Now.AddMilliseconds(milliseconds)
