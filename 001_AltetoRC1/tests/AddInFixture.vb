@@ -8,6 +8,8 @@ Imports Outlook = Microsoft.Office.Interop.Outlook
 ''' a new queue folder that holds one past and one future schedule.
 ''' </summary>
 Public Class AddInFixture
+    Implements IDisposable
+
     Public Const Email As String = "alteto.tester@gmail.com"
     Public Const Password As String = "stand-in-secret"
     Public ReadOnly Queue As String = IO.Path.Combine(IO.Path.GetTempPath(), "AltetoQueue-" & Guid.NewGuid().ToString("N"))
@@ -27,6 +29,19 @@ Public Class AddInFixture
         WriteSchedule(PastSchedule, Now.AddDays(-1), "Yesterday's news")
         WriteSchedule(FutureSchedule, Now.AddDays(1), "Tomorrow's news")
         AddIn.Startup()
+    End Sub
+
+    ''' <summary>
+    ''' The add-in's threads end with the tests' domain. This waits for a whole poll with nothing new, so
+    ''' that the poller is not ended while it shows new messages, which would make it ask the user.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dim quietSince As Date = Now
+        Dim until As Date = Now.AddSeconds(60)
+        While Now < until AndAlso Now < quietSince.AddSeconds(12)
+            If Application.OpenForms.OfType(Of InvisiWindow)().Any() Then quietSince = Now
+            Pump(100)
+        End While
     End Sub
 
     Private Shared Sub WriteSchedule(fileName As String, executionTime As Date, message As String)

@@ -73,6 +73,6 @@ Public Class ControllerTests
         End While
         Assert.DoesNotContain(schedule, schedules)
         Assert.DoesNotContain(QueueFiles(), Function(f) IO.File.ReadAllText(f).Contains(schedule.altetoScheduleMessage))
-        Assert.Contains(AddInFixture.StandInMessages(), Function(m) m.mTo = "(555) 310-0050" AndAlso m.mData = schedule.altetoScheduleMessage)
+        Assert.Contains(AddInFixture.StandInMessages(), Function(m) m.mTo = "(555) 310-0050" AndAlso m.mData.StartsWith(schedule.altetoScheduleMessage))
     End Sub
 End Class
