@@ -56,7 +56,14 @@ Public Class WindowTests
         Assert.True(window.OpenContactButton.Enabled)
         window.OpenContactButton.PerformClick()
         Assert.Contains(Application.OpenForms.Cast(Of Form)(), Function(f) f.Text = "Ann Smith - Contact")
-        Assert.Equal({"Alteto! Phone: Ann Smith"}, AddInFixture.Answer(Sub() window.RespondtoTextBarButtonItem.PerformClick(), Sub(dialer) dialer.Close()))
+        Dim numbers As String() = Nothing
+        Dim readNumbers As Action(Of Form) =
+            Sub(dialer)
+                numbers = CType(dialer, AltetoDialerWindow).TelephoneNumbersComboBox.Items.Cast(Of String)().ToArray()
+                dialer.Close()
+            End Sub
+        Assert.Equal({"Alteto! Phone: Ann Smith"}, AddInFixture.Answer(Sub() window.RespondtoTextBarButtonItem.PerformClick(), readNumbers))
+        Assert.Equal({"Home: (555) 201-2001", "Mobile: (555) 201-0001", "Work: (555) 201-1001"}, numbers)
 
         AddInFixture.SelectRows(window.TextActivitiesGridControl, texts.FindIndex(Function(m) m.mData = "Package delivered."))
         Assert.Equal("Unknown Contact", window.contactNameLabel.Text)

@@ -1,3 +1,4 @@
+' Part of the DevExpress stand-in (see Utils.vb): DevExpress isn't served, so these types run on plain WinForms.
 Imports DevExpress.LookAndFeel
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Repository
