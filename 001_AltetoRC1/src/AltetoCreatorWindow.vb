@@ -65,6 +65,7 @@ Public Class AltetoCreatorWindow
                     altetoScheduleProperties.altetoAttachments = _altetoAttachments
                     altetoScheduleProperties.altetoRecipients = _altetoRecipients
                     altetoScheduleProperties.altetoScheduleMessage = smsAltetoTextBox.Text
+                    altetoScheduleProperties.altetoSendInvites = _sendInvites
 
                     'Schedule the Alteto!
                     ScheduleAlteto(altetoScheduleProperties)

@@ -92,6 +92,7 @@ Public Class CreatorTests
             Single(Function(x) x.Element("altetoItemConfig").Element("altetoItemMessageConfigValue").Value = creator.smsAltetoTextBox.Text)
         Assert.Equal(due.ToString("g"), CDate(written.Element("altetoItemConfig").Element("altetoItemStartConfigValue").Value).ToString("g"))
         Assert.Equal("(555) 201-0001", written.Element("recipientsConfig").Element("recipientConfigValue").Value)
+        Assert.Equal("True", written.Element("altetoItemConfig").Element("altetoItemSendInvitesConfigValue").Value)
         Dim schedules As List(Of AltetoSchedule) = AltetoScheduledBroadcastController._scheduledClamrs
         AltetoScheduledBroadcastController.DeleteAltetoSchedule(schedules.Single(Function(s) s.altetoScheduleMessage = creator.smsAltetoTextBox.Text))
     End Sub
