@@ -125,8 +125,10 @@ namespace IxbeRel
                     else break;
                 }
             }
-            catch
+            catch (Exception e)
             {
+                // A page that can't be read fails the call, so no partial list passes for a whole one.
+                throw new InvalidOperationException("The " + service + " message ids could not be read: " + e.Message, e);
             }
             return list;
         }
@@ -291,8 +293,10 @@ namespace IxbeRel
                     else break;
                 }
             }
-            catch
+            catch (Exception e)
             {
+                // A message that can't be read fails the call, so no partial list passes for a whole one.
+                throw new InvalidOperationException("The " + service + " messages could not be read: " + e.Message, e);
             }
             return list;
         }
@@ -331,7 +335,9 @@ namespace IxbeRel
             sb.Append("&Passwd=" + UrlEncode(password));
             sb.Append("&source=" + UrlEncode("Alteto"));
 
-            string data = _webClient.UploadString(_google + "/accounts/ClientLogin?service=grandcentral" + sb, "POST", "");
+            // The account and password go in the form that is posted, not in the address.
+            _webClient.Headers[HttpRequestHeader.ContentType] = "application/x-www-form-urlencoded";
+            string data = _webClient.UploadString(_google + "/accounts/ClientLogin", "POST", "service=grandcentral" + sb);
 
             string auth = data.Split('=')[3];
             _webClient.Auth = auth;
@@ -343,6 +349,7 @@ namespace IxbeRel
             Stream s = response.GetResponseStream();
             var reader = new StreamReader(s, Encoding.UTF8);
             data = reader.ReadToEnd();
+            response.Close();
             _session = Regex.Match(data, "('_rnr_se':) '(.+)'").Groups[2].Value;
 
             if (!string.IsNullOrEmpty(_session))
@@ -567,14 +574,15 @@ namespace IxbeRel
             string header = string.Format(headertemplate, paramName, fileName, contentType);
             byte[] headerbytes = Encoding.UTF8.GetBytes(header);
             rs.Write(headerbytes, 0, headerbytes.Length);
-            var fileStream = new FileStream(file, FileMode.Open, FileAccess.Read);
-            var buffer = new byte[4096];
-            int bytesRead;
-            while ((bytesRead = fileStream.Read(buffer, 0, buffer.Length)) != 0)
+            using (var fileStream = new FileStream(file, FileMode.Open, FileAccess.Read))
             {
-                rs.Write(buffer, 0, bytesRead);
+                var buffer = new byte[4096];
+                int bytesRead;
+                while ((bytesRead = fileStream.Read(buffer, 0, buffer.Length)) != 0)
+                {
+                    rs.Write(buffer, 0, bytesRead);
+                }
             }
-            fileStream.Close();
             byte[] trailer = Encoding.ASCII.GetBytes("\r\n--" + boundary + "--\r\n");
             rs.Write(trailer, 0, trailer.Length);
             rs.Close();
@@ -597,6 +605,8 @@ namespace IxbeRel
             }
             finally
             {
+                if (wresp != null)
+                    wresp.Close();
                 webrequest = null;
             }
             return url2;
@@ -604,13 +614,13 @@ namespace IxbeRel
 
         private string MimeType(String Filename)
         {
-            string mime = @"application/octetstream";
+            string mime = @"application/octet-stream";
             try
             {
                 string ext = Path.GetExtension(Filename).ToLower();
-                RegistryKey rk = Registry.ClassesRoot.OpenSubKey(ext);
-                if (rk != null && rk.GetValue("Content Type") != null)
-                    mime = rk.GetValue("Content Type").ToString();
+                using (RegistryKey rk = Registry.ClassesRoot.OpenSubKey(ext))
+                    if (rk != null && rk.GetValue("Content Type") != null)
+                        mime = rk.GetValue("Content Type").ToString();
             }
             catch
             {

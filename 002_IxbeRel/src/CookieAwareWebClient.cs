@@ -17,7 +17,9 @@ namespace IxbeRel
             // Only HTTP requests get the header and cookies; other schemes pass through unchanged.
             if (request is HttpWebRequest)
             {
-                (request as HttpWebRequest).ContentLength = 0;
+                // A request with no form to post goes with an empty body.
+                if (request.ContentLength < 0)
+                    (request as HttpWebRequest).ContentLength = 0;
                 (request as HttpWebRequest).Headers.Add("Authorization", "GoogleLogin auth=" + m_auth);
                 (request as HttpWebRequest).CookieContainer = m_container;
             }

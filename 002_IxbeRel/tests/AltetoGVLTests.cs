@@ -122,6 +122,9 @@ namespace IxbeRel.Tests
             AltetoGVL gvl = LoggedIn();
             gvl.Logout(Key);
             Assert.Throws<WebException>(() => gvl.SendTextMessage(Key, "5552010001", "after sign-out"));
+            // The refused pages fail the lists, which don't come back empty as if complete.
+            Assert.Throws<InvalidOperationException>(() => gvl.GetMessageIds(Key, DateTime.Now.AddDays(-1)));
+            Assert.Throws<InvalidOperationException>(() => gvl.GetMessages(Key, new List<string> { "any" }));
         }
 
         [Fact]
@@ -143,16 +146,26 @@ namespace IxbeRel.Tests
             string received = null, header = null;
             Task server = Task.Run(() =>
             {
-                HttpListenerContext context = listener.GetContext();
-                header = context.Request.Headers["x-alteto-auth"];
-                received = new StreamReader(context.Request.InputStream, Encoding.UTF8).ReadToEnd();
-                context.Response.Close();
+                // Three uploads: each answer is released, so no upload waits for a connection.
+                for (int i = 0; i < 3; i++)
+                {
+                    HttpListenerContext context = listener.GetContext();
+                    header = context.Request.Headers["x-alteto-auth"];
+                    received = new StreamReader(context.Request.InputStream, Encoding.UTF8).ReadToEnd();
+                    context.Response.Close();
+                }
             });
             string file = Path.GetTempFileName();
             File.WriteAllText(file, "attached text");
             MethodInfo upload = typeof(AltetoGVL).GetMethod("HttpUploadFile", BindingFlags.NonPublic | BindingFlags.Instance);
-            var url = (string)upload.Invoke(new AltetoGVL(), new object[] { "u=user", "http://127.0.0.1:18581/upload/", file, "notes.txt", "alteto_file", "text/plain",
-                new NameValueCollection { { "alteto_group", "group-1" } } });
+            string url = null;
+            Task uploads = Task.Run(() =>
+            {
+                for (int i = 0; i < 3; i++)
+                    url = (string)upload.Invoke(new AltetoGVL(), new object[] { "u=user", "http://127.0.0.1:18581/upload/", file, "notes.txt", "alteto_file", "text/plain",
+                        new NameValueCollection { { "alteto_group", "group-1" } } });
+            });
+            Assert.True(uploads.Wait(20000));
             server.Wait(10000);
             listener.Stop();
             Assert.Equal("http://127.0.0.1:18581/upload/", url);

@@ -91,7 +91,9 @@ namespace GoogleVoice
             var query = request.QueryString;
             if (path == "/accounts/ClientLogin")
             {
-                if (query["Email"] == (string)_seed["email"] && query["Passwd"] == (string)_seed["password"])
+                // The account and password come in the posted form.
+                var form = HttpUtility.ParseQueryString(new StreamReader(request.InputStream).ReadToEnd());
+                if (form["Email"] == (string)_seed["email"] && form["Passwd"] == (string)_seed["password"])
                 {
                     string token = Guid.NewGuid().ToString("N");
                     Sessions[token] = Guid.NewGuid().ToString("N").Substring(0, 16);
