@@ -109,7 +109,7 @@ Public Class AltetoBroadcastController
     End Function
     ''' <summary>
     ''' Uploads all attachments in one call, even when there are none. If it fails,
-    ''' altetoAttachFilesURL keeps whatever value it already had.
+    ''' altetoAttachFilesURL is emptied, so that no earlier broadcast's link is sent.
     ''' </summary>
     Private Function BroadcastFiles() As Boolean
         Dim succeeded As Boolean = False
@@ -125,6 +125,7 @@ Public Class AltetoBroadcastController
             altetoAttachFilesURL = _gvl.UploadFiles("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, altetoMACAddress, attachedAltetoFiles)
             succeeded = True
         Catch e As Exception
+            altetoAttachFilesURL = ""
             MsgBox("There was an error broadcasting files. Please attempt to broadcast again to ensure file delivery.", , "File broadcast failed")
         End Try
         Return succeeded

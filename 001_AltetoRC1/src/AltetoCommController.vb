@@ -25,7 +25,7 @@ Public Class AltetoCommController
         If (canSend = True) Then
             Dim formattedPhoneNumber As String = FormatPhoneNumbers(phoneNumber)
             Try
-                canSend = _gvl.StartCall("YOUR_SHARED_KEY", phoneNumber, forwardingNumber)
+                canSend = _gvl.StartCall("YOUR_SHARED_KEY", formattedPhoneNumber, forwardingNumber)
                 If (canSend = True) Then
                     succeeded = True
                 End If
@@ -51,7 +51,7 @@ Public Class AltetoCommController
             Try
                 ' Success here follows the library call's return value, not just the absence of an
                 ' exception.
-                canSend = _gvl.SendTextMessage("YOUR_SHARED_KEY", phonenumber, textMessage)
+                canSend = _gvl.SendTextMessage("YOUR_SHARED_KEY", formattedPhoneNumber, textMessage)
                 If (canSend = True) Then
                     succeeded = True
                 End If
@@ -101,7 +101,8 @@ Public Class AltetoCommController
     End Function
     Private Function GroupTextMessages() As Boolean
         Dim succeeded As Boolean = False
-        Dim sentMessage As Boolean = SendTextMessage(textMessage)
+        ' The link to the uploaded files goes at the end of the message.
+        Dim sentMessage As Boolean = SendTextMessage(textMessage & IIf(String.IsNullOrEmpty(altetoAttachFilesURL) = False, " Attachments are located here: " & altetoAttachFilesURL, ""))
         If (sentMessage = True) Then
             succeeded = True
         End If
@@ -144,8 +145,8 @@ Public Class AltetoCommController
         Return succeeded
     End Function
     ''' <summary>
-    ''' All attachments go up in one call. If it fails, altetoAttachFilesURL keeps its previous
-    ''' value.
+    ''' All attachments go up in one call. If it fails, altetoAttachFilesURL is emptied, so that no
+    ''' earlier link is sent.
     ''' </summary>
     Private Function GroupTextFiles() As Boolean
         Dim succeeded As Boolean = False
@@ -159,6 +160,7 @@ Public Class AltetoCommController
             altetoAttachFilesURL = _gvl.UploadFiles("YOUR_SHARED_KEY", My.Settings.AltetoGVUsername, altetoMACAddress, attachedAltetoFiles)
             succeeded = True
         Catch e As Exception
+            altetoAttachFilesURL = ""
             MsgBox("There was an error uploading your group text files. Please attempt to broadcast again to ensure file delivery.", , "File broadcast failed")
         End Try
         Return succeeded

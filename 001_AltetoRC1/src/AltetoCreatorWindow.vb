@@ -11,7 +11,7 @@ Public Class AltetoCreatorWindow
         DevExpress.UserSkins.BonusSkins.Register()
 
         'Initialize the attachment browser directory.
-        altetoAttachOpenFileDialog.InitialDirectory = CStr(5)
+        altetoAttachOpenFileDialog.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
         ' This starts True to match the checkbox, which the designer sets as checked. The
         ' CheckedChanged handler keeps the two in step afterwards.
         _sendInvites = True
@@ -173,15 +173,14 @@ Public Class AltetoCreatorWindow
         ' the selected rows are available
         If Not (IsNothing(AltetoBroadCastRecipGridView.GetSelectedRows)) Then
             Dim selectedRows As Integer()
-            ' The row handles are taken once, before any removal. The grid is refreshed only after
-            ' the loop.
+            ' The row handles are taken once and turned into their recipients before any removal,
+            ' since a handle points into the list as it is. The grid is refreshed only after the loop.
             selectedRows = AltetoBroadCastRecipGridView.GetSelectedRows()
-            Dim selectedRecipient As AltetoContact
+            Dim selectedRecipients As List(Of AltetoContact) = selectedRows.Select(Function(selectedRowHandle) CType(AltetoBroadCastRecipGridView.GetRow(selectedRowHandle), AltetoContact)).ToList()
             'Iterate through the selected record rows and remove them from the grid control datasource
-            For Each selectedRowHandle As Integer In selectedRows
-                selectedRecipient = CType(AltetoBroadCastRecipGridView.GetRow(selectedRowHandle), AltetoContact)
+            For Each selectedRecipient As AltetoContact In selectedRecipients
                 _altetoRecipients.Remove(selectedRecipient)
-            Next selectedRowHandle
+            Next selectedRecipient
         End If
         ' This reassigns and refreshes the grid so it drops the removed rows.
         AltetoBroadCastRecipGridControl.DataSource = _altetoRecipients
@@ -224,12 +223,12 @@ Public Class AltetoCreatorWindow
         If Not (IsNothing(AttachmentsGridView.GetSelectedRows)) Then
             Dim selectedRows As Integer()
             selectedRows = AttachmentsGridView.GetSelectedRows()
-            Dim selectedAttachment As AltetoAttachment
+            ' As with recipients, the handles become attachments before any removal.
+            Dim selectedAttachments As List(Of AltetoAttachment) = selectedRows.Select(Function(selectedRowHandle) CType(AttachmentsGridView.GetRow(selectedRowHandle), AltetoAttachment)).ToList()
             'Iterate through the selected record rows and remove them from the grid control datasource
-            For Each selectedRowHandle As Integer In selectedRows
-                selectedAttachment = CType(AttachmentsGridView.GetRow(selectedRowHandle), AltetoAttachment)
+            For Each selectedAttachment As AltetoAttachment In selectedAttachments
                 _altetoAttachments.Remove(selectedAttachment)
-            Next selectedRowHandle
+            Next selectedAttachment
         End If
         AttachmentsGridControl.DataSource = _altetoAttachments
         AttachmentsGridControl.RefreshDataSource()

@@ -79,7 +79,7 @@ Public Class AltetoDialerWindow
 
     ''' <summary>
     ''' Called once from the constructor and then on every timer tick (1000 ms) while Active Refresh
-    ''' is on. It rebuilds the grid from the shared message list each time.
+    ''' is on. It rebuilds the grid's rows from the shared message list each time.
     ''' </summary>
     Public Sub RefreshActivityGrids()
         Dim activitiesList As List(Of AltetoMessage)
@@ -117,13 +117,15 @@ Public Class AltetoDialerWindow
 
 
                     'Current messages
-                    ContactActivitiesGridControl.DataSource = contactActivities
+                    AltetoMessagesWindow.RefillActivityGrid(ContactActivitiesGridControl, contactActivities)
                     ContactActivitiesGridControl.RefreshDataSource()
 
                 End If
 
             End If
         Catch ex As Exception
+            ' Refresh pauses, so the timer opens no further box; Start resumes it.
+            PauseRefreshBarButtonItem_ItemClick(Nothing, Nothing)
             MessageBox.Show("There was an issue retrieving this contact's activities. Please try to refresh activities again." & Environment.NewLine & ex.Message, "Refresh Activities issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 

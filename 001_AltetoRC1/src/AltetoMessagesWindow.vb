@@ -15,8 +15,8 @@ Public Class AltetoMessagesWindow
 
     ''' <summary>
     ''' Rebuilds all four grids from the shared AltetoController._altetoMessages list. The timer calls
-    ''' this on every tick. Each of the three filtered tabs gets a fresh list on each call, while
-    ''' the All Activities tab is bound to the shared list itself.
+    ''' this on every tick. Each of the three filtered tabs is refilled from a fresh list on each
+    ''' call, while the All Activities tab is bound to the shared list itself.
     ''' </summary>
     Public Sub RefreshActivityGrids()
         Try
@@ -38,7 +38,7 @@ Public Class AltetoMessagesWindow
                 ' placeholder when its mId is unset, so a tab with no matches ends up empty.
                 combinedMessagesList.RemoveAll(Function(x) String.IsNullOrEmpty(x.mId))
 
-                Me.TextActivitiesGridControl.DataSource = combinedMessagesList
+                RefillActivityGrid(Me.TextActivitiesGridControl, combinedMessagesList)
                 Me.TextActivitiesGridControl.RefreshDataSource()
 
                 ' Any type other than "Text" or "Voicemail" lands on the Phone tab, so a new
@@ -49,7 +49,7 @@ Public Class AltetoMessagesWindow
 
                 phoneMessagesList.RemoveAll(Function(x) String.IsNullOrEmpty(x.mId))
 
-                Me.PhoneActivitiesGridControl.DataSource = phoneMessagesList
+                RefillActivityGrid(Me.PhoneActivitiesGridControl, phoneMessagesList)
                 Me.PhoneActivitiesGridControl.RefreshDataSource()
 
                 Dim voicemailMessagesList As List(Of AltetoMessage) = (From data In altetoMessagesList _
@@ -58,7 +58,7 @@ Public Class AltetoMessagesWindow
 
                 voicemailMessagesList.RemoveAll(Function(x) String.IsNullOrEmpty(x.mId))
 
-                Me.VoicemailActivitiesGridControl.DataSource = voicemailMessagesList
+                RefillActivityGrid(Me.VoicemailActivitiesGridControl, voicemailMessagesList)
                 Me.VoicemailActivitiesGridControl.RefreshDataSource()
 
                 ' Bound without the mId filter, so rows lacking an mId still appear in this grid
@@ -68,8 +68,24 @@ Public Class AltetoMessagesWindow
 
             End If
         Catch ex As Exception
+            ' Refresh pauses, so the timer opens no further box; Start resumes it.
+            PauseRefreshBarButtonItem_ItemClick(Nothing, Nothing)
             MessageBox.Show("There was an issue retrieving your activities. Please try to refresh your activities again." & Environment.NewLine & ex.Message, "Refresh Activities issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Binds a grid to its list the first time, then refills that list, so that a refresh keeps the
+    ''' grid's focused row.
+    ''' </summary>
+    Friend Shared Sub RefillActivityGrid(ByVal activityGrid As DevExpress.XtraGrid.GridControl, ByVal activities As List(Of AltetoMessage))
+        Dim shownActivities As List(Of AltetoMessage) = TryCast(activityGrid.DataSource, List(Of AltetoMessage))
+        If shownActivities Is Nothing Then
+            activityGrid.DataSource = activities
+        Else
+            shownActivities.Clear()
+            shownActivities.AddRange(activities)
+        End If
     End Sub
 
     Private Sub RefreshActivitiesBarButtonItem_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles RefreshActivitiesBarButtonItem.ItemClick
@@ -133,7 +149,7 @@ Public Class AltetoMessagesWindow
     Private Sub PlayVoicemailBarButtonItem_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles PlayVoicemailBarButtonItem.ItemClick
         Dim altetoMessage As AltetoMessage
         altetoMessage = RibbonGetFocusedRowObjects()
-        If altetoMessage.mType = "Voicemail" Then
+        If altetoMessage IsNot Nothing AndAlso altetoMessage.mType = "Voicemail" Then
             PlayAltetoMessageVoiceMail(altetoMessage.mId)
         Else
             MessageBox.Show("The activity you have selected has no voicemail to play. Please select an activity of type 'Voicemail' to play voicemails.", "Voicemail not available", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -143,6 +159,8 @@ Public Class AltetoMessagesWindow
     Private Sub ReturnCallBarButtonItem_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ReturnCallBarButtonItem.ItemClick
         Dim altetoMessage As AltetoMessage
         altetoMessage = RibbonGetFocusedRowObjects()
+        ' With no focused row there is no number to open the dialer with.
+        If altetoMessage Is Nothing Then Exit Sub
         Dim altetoOutlookIntegration As New OutlookHelper
         Dim contact As Outlook.ContactItem
         Dim contactNumListBox As List(Of String)
@@ -162,6 +180,7 @@ Public Class AltetoMessagesWindow
             Dim numDialer As AltetoDialerWindow
             numDialer = New AltetoDialerWindow(contactNumListBox, contact.FullName)
             numDialer.ShowDialog()
+            numDialer.Dispose()
         Else
             'Add last message phone number
             If altetoMessage.mTo <> "Me" Then
@@ -176,6 +195,7 @@ Public Class AltetoMessagesWindow
             Dim numDialer As AltetoDialerWindow
             numDialer = New AltetoDialerWindow(phNumList, "Unknown Contact")
             numDialer.ShowDialog()
+            numDialer.Dispose()
         End If
     End Sub
 
@@ -186,6 +206,8 @@ Public Class AltetoMessagesWindow
     Private Sub RespondtoTextBarButtonItem_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles RespondtoTextBarButtonItem.ItemClick
         Dim altetoMessage As AltetoMessage
         altetoMessage = RibbonGetFocusedRowObjects()
+        ' With no focused row there is no number to open the dialer with.
+        If altetoMessage Is Nothing Then Exit Sub
         Dim altetoOutlookIntegration As New OutlookHelper
         Dim contact As Outlook.ContactItem
         Dim contactNumListBox As List(Of String)
@@ -202,6 +224,7 @@ Public Class AltetoMessagesWindow
             Dim numDialer As AltetoDialerWindow
             numDialer = New AltetoDialerWindow(contactNumListBox, contact.FullName)
             numDialer.ShowDialog()
+            numDialer.Dispose()
         Else
             'Add last message phone number
             If altetoMessage.mTo <> "Me" Then
@@ -214,6 +237,7 @@ Public Class AltetoMessagesWindow
             Dim numDialer As AltetoDialerWindow
             numDialer = New AltetoDialerWindow(phNumList, "Unknown Contact")
             numDialer.ShowDialog()
+            numDialer.Dispose()
         End If
     End Sub
 

@@ -62,7 +62,7 @@ Public Class AltetoOptions
                     If GVlogin.ForwardingNumbers.Contains(My.Settings.AltetoPreferredCallBackNumber) Then
                         Me.ForwardingNumberComboBox.SelectedItem = My.Settings.AltetoPreferredCallBackNumber
                     End If
-                Else
+                ElseIf Me.ForwardingNumberComboBox.Items.Count <> 0 Then
                     My.Settings.AltetoPreferredCallBackNumber = CStr(Me.ForwardingNumberComboBox.Items(0))
                     My.Settings.Save()
                 End If

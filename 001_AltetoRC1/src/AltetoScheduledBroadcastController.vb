@@ -8,9 +8,10 @@ Public Class AltetoScheduledBroadcastController
     Private Shared scheduledClamrs As New List(Of AltetoSchedule)
     ''' <summary>
     ''' The thread is started only in the constructor. A Thread can be started once, so a second
-    ''' construction throws and ends up in the catch below.
+    ''' construction throws and ends up in the catch below. It is a background thread, so that it
+    ''' ends with the host's process.
     ''' </summary>
-    Private Shared altetoBroadcastSenderThread As New System.Threading.Thread(AddressOf SendScheduledClamrs)
+    Private Shared altetoBroadcastSenderThread As New System.Threading.Thread(AddressOf SendScheduledClamrs) With {.IsBackground = True}
 
     Public Sub New()
         Try
@@ -42,7 +43,8 @@ Public Class AltetoScheduledBroadcastController
 
     Public Shared ReadOnly Property _scheduledClamrs As Object
         Get
-            ' This is the live shared list that the worker thread queries.
+            ' This is the live shared list that the worker thread queries. This class changes and
+            ' queries it under its lock.
             Return scheduledClamrs
         End Get
     End Property
@@ -129,7 +131,9 @@ Public Class AltetoScheduledBroadcastController
                     methodReturnValue = True
 
                     'Add this schedule to list of scheduled Alteto!'s
-                    scheduledClamrs.Add(_altetoSchedule)
+                    SyncLock scheduledClamrs
+                        scheduledClamrs.Add(_altetoSchedule)
+                    End SyncLock
 
                 End If
 
@@ -153,7 +157,9 @@ Public Class AltetoScheduledBroadcastController
         Try
 
             'Remove schedule from collection of scheduled Alteto!'s
-            scheduledClamrs.Remove(_altetoSchedule)
+            SyncLock scheduledClamrs
+                scheduledClamrs.Remove(_altetoSchedule)
+            End SyncLock
 
             'loop through alteto! files in folder
             Dim directory As String() = System.IO.Directory.GetFiles(My.Settings.AltetoQueueDirectory, "*.xml")
@@ -199,10 +205,13 @@ Public Class AltetoScheduledBroadcastController
         Dim methodReturnValue As Boolean = False
 
         'Query to check if altetoSchedule is already in the list
-        Dim query = (From data In scheduledClamrs
+        Dim query As List(Of AltetoSchedule)
+        SyncLock scheduledClamrs
+            query = (From data In scheduledClamrs
                      Where (data.altetoExecutionTime = _altetoSchedule.altetoExecutionTime And _
                             data.altetoScheduleMessage = _altetoSchedule.altetoScheduleMessage)
                      Select data).DefaultIfEmpty(Nothing).ToList()
+        End SyncLock
         'Check if results object is empty
         If Not query Is Nothing AndAlso query.Count <> 0 AndAlso Not query(0) Is Nothing Then
 
@@ -220,11 +229,14 @@ Public Class AltetoScheduledBroadcastController
             'Stores list of scheduled clamrs to remove from the queue
             Dim scheduledClamrsQueueForDeletion As New List(Of AltetoSchedule)
 
-            'Query for scheduled clamrs due within the last minute
-            Dim query = (From data In scheduledClamrs
-                         Where (data.altetoExecutionTime >= DateTime.Now.AddSeconds(-60) And _
-                                data.altetoExecutionTime <= DateTime.Now)
+            ' Query for scheduled clamrs that are due, including those that fell due while an earlier
+            ' pass was held up
+            Dim query As List(Of AltetoSchedule)
+            SyncLock scheduledClamrs
+                query = (From data In scheduledClamrs
+                         Where (data.altetoExecutionTime <= DateTime.Now)
                          Select data).DefaultIfEmpty(Nothing).ToList()
+            End SyncLock
             'Check if results object is empty
             If Not query Is Nothing AndAlso Not query(0) Is Nothing Then
 

@@ -41,9 +41,9 @@ Public Class ContactResolver
                         ' For a "MOBILE" entry the address itself is a phone number. That entry
                         ' gets no email address, and its name comes from the entry.
                         If Not member.Type = ("MOBILE") Then
-                            ' A member with no linked contact throws on the next access. That ends
-                            ' this list, but its earlier members stay in the list.
+                            ' A member with no linked contact is skipped, and the list goes on.
                             Dim outlookContact As Outlook.ContactItem = member.GetContact
+                            If outlookContact Is Nothing Then Continue For
                             Dim altetoContact As New AltetoContact
                             If Not String.IsNullOrEmpty(outlookContact.FullName) Then
                                 altetoContact.altetoContactFullName = outlookContact.FullName
@@ -140,6 +140,8 @@ Public Class ContactResolver
                                 End If
                             Else
                                 Dim exchangeUser As Outlook.ExchangeUser = member.GetExchangeUser
+                                ' A member that is neither, such as a nested list, is skipped.
+                                If exchangeUser Is Nothing Then Continue For
 
                                 If Not String.IsNullOrEmpty(exchangeUser.Name) Then
                                     newAltetoContact.altetoContactFullName = exchangeUser.Name

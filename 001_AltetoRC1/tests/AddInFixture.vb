@@ -28,7 +28,16 @@ Public Class AddInFixture
         IO.Directory.CreateDirectory(Queue)
         WriteSchedule(PastSchedule, Now.AddDays(-1), "Yesterday's news")
         WriteSchedule(FutureSchedule, Now.AddDays(1), "Tomorrow's news")
-        AddIn.Startup()
+        ' As in Outlook, the add-in starts on a thread whose message loop then runs.
+        Dim started As New Threading.ManualResetEvent(False)
+        Dim outlookThread As New Threading.Thread(Sub()
+                                                      AddIn.Startup()
+                                                      started.Set()
+                                                      Application.Run()
+                                                  End Sub) With {.IsBackground = True}
+        outlookThread.SetApartmentState(Threading.ApartmentState.STA)
+        outlookThread.Start()
+        started.WaitOne()
     End Sub
 
     ''' <summary>

@@ -42,8 +42,9 @@ Public Class ContactResolverTests
     End Sub
 
     <Fact>
-    Public Sub AFailingMember_EndsOnlyItsOwnList()
+    Public Sub AMemberWithoutAContact_IsSkipped_AndItsListGoesOn()
         Assert.Equal({"Carl Diaz|(555) 201-0003|(555) 201-0003|carl@example.com",
+                      "Eve Park|||eve@example.com",
                       "Bob Jones|(555) 201-0002|(555) 201-0002|bob.jones@corp.example"},
                      Described(Resolve("Old Friends", "Nobody In The Book", "Bob Jones")))
     End Sub

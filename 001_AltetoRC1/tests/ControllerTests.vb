@@ -35,6 +35,15 @@ Public Class ControllerTests
         Assert.DoesNotContain(AddInFixture.StandInMessages(), Function(m) m.mTo = "(555) 310-0020" AndAlso m.mData.StartsWith("Please join"))
     End Sub
 
+    <Fact>
+    Public Sub SendGroupText_EndsTheMessageWithTheAttachmentLink()
+        Dim message As String = "Group " & Guid.NewGuid().ToString("N")
+        Dim attachments As New List(Of AltetoAttachment) From {New AltetoAttachment With {.altetoFileName = "plan.pdf", .altetoFileLocation = "C:\docs\plan.pdf"}}
+        Assert.True(New AltetoCommController().SendGroupText(Recipients(60, 2), attachments, message))
+        ' The media server never answers here, so the link is the upload's answer: its error.
+        Assert.Contains(AddInFixture.StandInMessages(), Function(m) m.mTo = "(555) 310-0061" AndAlso m.mData.StartsWith(message & " Attachments are located here: "))
+    End Sub
+
     Private Function QueueFiles() As String()
         Return IO.Directory.GetFiles(_fixture.Queue, "*.xml")
     End Function
@@ -66,13 +75,20 @@ Public Class ControllerTests
         Dim schedule As New AltetoSchedule With {.altetoExecutionTime = due.AddTicks(-(due.Ticks Mod TimeSpan.TicksPerSecond)), .altetoScheduleMessage = "Due " & Guid.NewGuid().ToString("N"),
             .altetoRecipients = Recipients(50, 1), .altetoAttachments = New List(Of AltetoAttachment)}
         Assert.True(AltetoScheduledBroadcastController.CreateAltetoSchedule(schedule))
+        ' One that fell due while the sender was held up is sent too.
+        Dim overdue As New AltetoSchedule With {.altetoExecutionTime = schedule.altetoExecutionTime.AddMinutes(-3), .altetoScheduleMessage = "Overdue " & Guid.NewGuid().ToString("N"),
+            .altetoRecipients = Recipients(51, 1), .altetoAttachments = New List(Of AltetoAttachment)}
+        Assert.True(AltetoScheduledBroadcastController.CreateAltetoSchedule(overdue))
         Dim schedules As List(Of AltetoSchedule) = AltetoScheduledBroadcastController._scheduledClamrs
         Dim until As Date = Now.AddSeconds(50)
-        While schedules.Contains(schedule) AndAlso Now < until
+        While (schedules.Contains(schedule) OrElse schedules.Contains(overdue)) AndAlso Now < until
             Threading.Thread.Sleep(500)
         End While
         Assert.DoesNotContain(schedule, schedules)
+        Assert.DoesNotContain(overdue, schedules)
         Assert.DoesNotContain(QueueFiles(), Function(f) IO.File.ReadAllText(f).Contains(schedule.altetoScheduleMessage))
-        Assert.Contains(AddInFixture.StandInMessages(), Function(m) m.mTo = "(555) 310-0050" AndAlso m.mData.StartsWith(schedule.altetoScheduleMessage))
+        Dim received As List(Of AltetoMessage) = AddInFixture.StandInMessages()
+        Assert.Contains(received, Function(m) m.mTo = "(555) 310-0050" AndAlso m.mData.StartsWith(schedule.altetoScheduleMessage))
+        Assert.Contains(received, Function(m) m.mTo = "(555) 310-0051" AndAlso m.mData.StartsWith(overdue.altetoScheduleMessage))
     End Sub
 End Class

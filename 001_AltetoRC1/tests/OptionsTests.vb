@@ -28,6 +28,10 @@ Public Class OptionsTests
         Assert.Equal("wrong", _settings.AltetoGVPassword)
         Assert.Equal({"Successful login test"}, SaveAccount(options, AddInFixture.Password))
         Assert.Equal(AddInFixture.Password, _settings.AltetoGVPassword)
+        ' The settings file that Save wrote holds no plain password.
+        Dim userConfigs = IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", IO.SearchOption.AllDirectories).Where(Function(f) f.Contains("AltetoRC1.Tests"))
+        Assert.NotEmpty(userConfigs)
+        Assert.All(userConfigs, Sub(f) Assert.DoesNotContain(AddInFixture.Password, IO.File.ReadAllText(f)))
         Assert.Equal("5559870000", options.GVNumberTextBox.Text)
         Assert.Equal({"15552010099", "Gmail Chat - alteto.tester@gmail.com"}, options.ForwardingNumberComboBox.Items.Cast(Of String)())
         options.Close()

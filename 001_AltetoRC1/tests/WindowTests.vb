@@ -93,6 +93,17 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub MessagesWindow_WithNoFocusedRow_PlaysNoVoicemail_AndOpensNoDialer()
+        Dim window As New AltetoMessagesWindow()
+        window.Show()
+        ' Before the first refresh, no grid has a row.
+        Assert.Equal({"Voicemail not available"}, AddInFixture.Answer(Sub() window.PlayVoicemailBarButtonItem.PerformClick()))
+        Assert.Empty(AddInFixture.Answer(Sub() window.ReturnCallBarButtonItem.PerformClick()))
+        Assert.Empty(AddInFixture.Answer(Sub() window.RespondtoTextBarButtonItem.PerformClick()))
+        window.Close()
+    End Sub
+
+    <Fact>
     Public Sub Dialer_KeysInANumber_CallsAndTextsIt()
         Dim dialer As New AltetoDialerWindow(New List(Of String), "New Contact")
         dialer.Show()
@@ -131,21 +142,53 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub Dialer_WhoseRefreshFails_WarnsOnce_AndPausesRefresh()
+        Dim messages As List(Of AltetoMessage) = AltetoController._altetoMessages
+        Dim broken As New AltetoMessage With {.mId = "no-number", .mType = "Placed", .mFrom = "Me", .mTo = Nothing, .mDate = Now.ToString()}
+        messages.Add(broken)
+        Try
+            Dim dialer As AltetoDialerWindow = Nothing
+            Assert.Equal({"Refresh Activities issue"}, AddInFixture.Answer(Sub() dialer = New AltetoDialerWindow(New List(Of String) From {"Mobile: (555) 201-0001"}, "Ann Smith")))
+            Assert.Equal({"Refresh Activities issue"}, AddInFixture.Answer(Sub()
+                                                                                 dialer.Show()
+                                                                                 AddInFixture.Pump(2500)
+                                                                             End Sub))
+            Assert.False(dialer.TimerMessageCheckTimer.Enabled)
+            Assert.True(dialer.RefreshActivitiesBarButtonItem.Enabled)
+            dialer.Close()
+        Finally
+            messages.Remove(broken)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ANewText_IsFoundByThePoller_WhoseBalloonOpensTheMessagesWindow()
         Assert.True(New AltetoCommController().TextContact("5553400001", "Poll me"))
         Dim messages As List(Of AltetoMessage) = AltetoController._altetoMessages
-        Dim balloonShown As Boolean = False
+        Dim balloonAnswers As Boolean? = Nothing
         Dim until As Date = Now.AddSeconds(40)
-        While Not messages.ToList().Any(Function(m) m.mTo = "(555) 340-0001") AndAlso Now < until
-            balloonShown = balloonShown Or Application.OpenForms.OfType(Of InvisiWindow)().Any()
+        While Not (messages.ToList().Any(Function(m) m.mTo = "(555) 340-0001") AndAlso balloonAnswers.HasValue) AndAlso Now < until
+            Dim shownBalloon As InvisiWindow = Application.OpenForms.OfType(Of InvisiWindow)().FirstOrDefault()
+            ' The balloon runs on the add-in's thread, whose loop answers it.
+            If shownBalloon IsNot Nothing AndAlso Not balloonAnswers.HasValue Then balloonAnswers = shownBalloon.BeginInvoke(New Func(Of Boolean)(Function() True)).AsyncWaitHandle.WaitOne(1000)
             AddInFixture.Pump(100)
         End While
         Assert.Contains(messages.ToList(), Function(m) m.mTo = "(555) 340-0001" AndAlso m.mData = "Poll me")
-        While Not balloonShown AndAlso Now < until
-            balloonShown = Application.OpenForms.OfType(Of InvisiWindow)().Any()
+        Assert.True(balloonAnswers)
+
+        ' Set while the poller shows the balloon: the passes that the service refuses leave the poller running.
+        Dim settings = AltetoRC1.My.MySettings.Default
+        settings.AltetoGVPassword = "wrong"
+        Dim gvl As New AltetoGVL()
+        gvl.Login("YOUR_SHARED_KEY", AddInFixture.Email, AddInFixture.Password)
+        gvl.SendTextMessage("YOUR_SHARED_KEY", "5553400002", "Poll me again")
+        AddInFixture.Pump(15000)
+        settings.AltetoGVPassword = AddInFixture.Password
+        until = Now.AddSeconds(40)
+        While Not messages.ToList().Any(Function(m) m.mTo = "(555) 340-0002") AndAlso Now < until
             AddInFixture.Pump(100)
         End While
-        Assert.True(balloonShown)
+        Assert.Contains(messages.ToList(), Function(m) m.mTo = "(555) 340-0002" AndAlso m.mData = "Poll me again")
 
         Dim balloon As New InvisiWindow()
         GetType(InvisiWindow).GetMethod("NewMessagesNotifyIcon_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(balloon, {balloon, EventArgs.Empty})

@@ -30,11 +30,17 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("")>  _
         Public Property AltetoGVPassword() As String
+            'The password is stored protected for the current user; one stored before that is read as it is.
             Get
-                Return CType(Me("AltetoGVPassword"),String)
+                Dim storedPassword As String = CType(Me("AltetoGVPassword"),String)
+                Try
+                    Return Global.System.Text.Encoding.UTF8.GetString(Global.System.Security.Cryptography.ProtectedData.Unprotect(Global.System.Convert.FromBase64String(storedPassword), Nothing, Global.System.Security.Cryptography.DataProtectionScope.CurrentUser))
+                Catch
+                    Return storedPassword
+                End Try
             End Get
             Set
-                Me("AltetoGVPassword") = value
+                Me("AltetoGVPassword") = Global.System.Convert.ToBase64String(Global.System.Security.Cryptography.ProtectedData.Protect(Global.System.Text.Encoding.UTF8.GetBytes(value), Nothing, Global.System.Security.Cryptography.DataProtectionScope.CurrentUser))
             End Set
         End Property
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
