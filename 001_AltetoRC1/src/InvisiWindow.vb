@@ -17,4 +17,12 @@ Public Class InvisiWindow
         Dim _altetoMessagesWindow As New AltetoMessagesWindow
         _altetoMessagesWindow.Show()
     End Sub
+
+    ''' <summary>
+    ''' Mono's NotifyIcon does not join the designer's container, so the window disposes its icon itself;
+    ''' else each balloon leaves an icon in the tray.
+    ''' </summary>
+    Private Sub InvisiWindow_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        NewMessagesNotifyIcon.Dispose()
+    End Sub
 End Class

@@ -194,6 +194,6 @@ Public Class WindowTests
         GetType(InvisiWindow).GetMethod("NewMessagesNotifyIcon_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(balloon, {balloon, EventArgs.Empty})
         Dim opened As AltetoMessagesWindow = Application.OpenForms.OfType(Of AltetoMessagesWindow)().Single()
         opened.Close()
-        balloon.Close()
+        balloon.Dispose()
     End Sub
 End Class
