@@ -11,7 +11,7 @@ trap 'kill $standin 2>/dev/null' EXIT
 sleep 2
 runner=${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 results=$(mktemp -d)
-for tests in 002_IxbeRel/tests/bin/Debug/net48/IxbeRel.Tests.dll 001_AltetoRC1/tests/bin/Debug/net48/AltetoRC1.Tests.dll; do
+for tests in IxbeRel/tests/bin/Debug/net48/IxbeRel.Tests.dll AltetoRC1/tests/bin/Debug/net48/AltetoRC1.Tests.dll; do
   # Mono's runner has been seen to hang once after its tests; a second run makes up for that.
   for attempt in 1 2; do
     timeout 600 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "$tests" -xml "$results/$(basename "$tests").xml"
