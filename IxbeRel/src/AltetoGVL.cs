@@ -76,8 +76,8 @@ namespace IxbeRel
             {
                 string session = "?_rnr_se=" + UrlEncode(_session);
                 int page = 1;
-                bool done = true;
-                while (done)
+                bool morePages = true;
+                while (morePages)
                 {
                     string p = string.Empty;
                     if (page > 1)
@@ -107,7 +107,7 @@ namespace IxbeRel
                                     var start = new DateTime(Convert.ToInt32(y), Convert.ToInt32(m), Convert.ToInt32(day));
                                     if (start < startDateTime)
                                     {
-                                        done = false;
+                                        morePages = false;
                                         break;
                                     }
                                 }
@@ -117,9 +117,9 @@ namespace IxbeRel
                                 list.Add(gvm.id);
                         }
 
-                        if (done)
+                        if (morePages)
                             if (gvmc.totalSize <= page*gvmc.resultsPerPage)
-                                done = false;
+                                morePages = false;
                         page++;
                     }
                     else break;
@@ -140,8 +140,8 @@ namespace IxbeRel
             {
                 string session = "?_rnr_se=" + UrlEncode(_session);
                 int page = 1;
-                bool done = true;
-                while (done)
+                bool morePages = true;
+                while (morePages)
                 {
                     string p = string.Empty;
                     if (page > 1)
@@ -177,8 +177,8 @@ namespace IxbeRel
                                         {
                                             continue;
                                         }
-                                        string ignore = XElement.Parse(reg.Matches(d)[0].Value + "</div>").Attribute("id").Value;
-                                        if (ignore != gvm.id)
+                                        string sectionId = XElement.Parse(reg.Matches(d)[0].Value + "</div>").Attribute("id").Value;
+                                        if (sectionId != gvm.id)
                                         {
                                             continue;
                                         }
@@ -284,7 +284,7 @@ namespace IxbeRel
                         }
 
                         if (gvmc.totalSize <= page*gvmc.resultsPerPage)
-                            done = false;
+                            morePages = false;
 
                         if (page > 50)
                             break;
@@ -341,11 +341,11 @@ namespace IxbeRel
 
             string auth = data.Split('=')[3];
             _webClient.Auth = auth;
-            var request = (HttpWebRequest) WebRequest.Create(_google + "/voice/b/0");
+            var request = WebRequest.Create(_google + "/voice/b/0");
             request.Method = "GET";
             request.ContentLength = 0;
             request.Headers.Add("Authorization", "GoogleLogin auth=" + auth);
-            var response = (HttpWebResponse) request.GetResponse();
+            var response = request.GetResponse();
             Stream s = response.GetResponseStream();
             var reader = new StreamReader(s, Encoding.UTF8);
             data = reader.ReadToEnd();
@@ -486,7 +486,7 @@ namespace IxbeRel
             mywebclient.Headers.Add("x-alteto-auth", authHeader);
             try
             {
-                string response = mywebclient.UploadString(@"https://mediashare.example/register/", null, @"key=" + UrlEncode(key));
+                mywebclient.UploadString(@"https://mediashare.example/register/", null, @"key=" + UrlEncode(key));
                 return true;
             }
             catch
@@ -503,7 +503,7 @@ namespace IxbeRel
             mywebclient.Headers.Add("x-alteto-auth", authHeader);
             try
             {
-                string response = mywebclient.UploadString(@"https://mediashare.example/new/", null, "");
+                mywebclient.UploadString(@"https://mediashare.example/new/", null, "");
                 return true;
             }
             catch
@@ -547,7 +547,7 @@ namespace IxbeRel
 
         private string HttpUploadFile(string authHeader, string url, string file, string fileName, string paramName, string contentType, NameValueCollection nvc)
         {
-            string url2 = string.Empty;
+            string responseUrl = string.Empty;
             string boundary = "---------------------------" + DateTime.Now.Ticks.ToString("x");
             byte[] boundarybytes = Encoding.ASCII.GetBytes("\r\n--" + boundary + "\r\n");
             var webrequest = (HttpWebRequest) WebRequest.Create(url);
@@ -590,9 +590,7 @@ namespace IxbeRel
             try
             {
                 wresp = webrequest.GetResponse();
-                Stream stream2 = wresp.GetResponseStream();
-                var reader2 = new StreamReader(stream2);
-                url2 = wresp.ResponseUri.ToString();
+                responseUrl = wresp.ResponseUri.ToString();
             }
             catch (Exception)
             {
@@ -609,7 +607,7 @@ namespace IxbeRel
                     wresp.Close();
                 webrequest = null;
             }
-            return url2;
+            return responseUrl;
         }
 
         private string MimeType(String Filename)

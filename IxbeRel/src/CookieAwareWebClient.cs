@@ -19,8 +19,8 @@ namespace IxbeRel
             {
                 // A request with no form to post goes with an empty body.
                 if (request.ContentLength < 0)
-                    (request as HttpWebRequest).ContentLength = 0;
-                (request as HttpWebRequest).Headers.Add("Authorization", "GoogleLogin auth=" + m_auth);
+                    request.ContentLength = 0;
+                request.Headers.Add("Authorization", "GoogleLogin auth=" + m_auth);
                 (request as HttpWebRequest).CookieContainer = m_container;
             }
             return request;
