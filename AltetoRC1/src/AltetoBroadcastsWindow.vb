@@ -35,7 +35,7 @@ Public Class AltetoBroadcastsWindow
     'Deletes a broadcast from the list and storage.
     'History: This is a hack...I can't get the grid view to delete the row locally or in storage.
     'I needed a 1.0 product fast, so it's the best I can do...for now.
-    Private Sub DeleteBroadcastBarButtonItem_ItemClick_1(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles DeleteBroadcastBarButtonItem.ItemClick
+    Private Sub DeleteBroadcastBarButtonItem_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles DeleteBroadcastBarButtonItem.ItemClick
 
         ' Nothing only when the controller's list was Nothing when last assigned.
         If Me.BroadcastsGridControl.DataSource IsNot Nothing Then

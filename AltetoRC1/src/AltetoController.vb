@@ -156,7 +156,7 @@ Public Class AltetoController
 
         Try
             Dim web As WebClient = New WebClient()
-            Dim myfile As Byte() = web.DownloadData("http://www.google.com")
+            web.DownloadData("http://www.google.com")
             CheckIfOnline = True
         Catch ex As Exception
             Return CheckIfOnline

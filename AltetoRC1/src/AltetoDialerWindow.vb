@@ -204,11 +204,11 @@ Public Class AltetoDialerWindow
 
     End Function
 
-    Private Sub AttachFileButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AttachFilePhoneButton.Click
+    Private Sub AttachFilePhoneButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AttachFilePhoneButton.Click
         altetoDialerAttachOpenFileDialog.ShowDialog()
     End Sub
 
-    Private Sub altetoAttachOpenFileDialog_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles altetoDialerAttachOpenFileDialog.FileOk
+    Private Sub altetoDialerAttachOpenFileDialog_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles altetoDialerAttachOpenFileDialog.FileOk
 
         Dim selectedFiles As String() = altetoDialerAttachOpenFileDialog.FileNames
         Dim selectedAttachment As AltetoAttachment

@@ -9,7 +9,7 @@ Public Class AltetoEULA
         Me.EndUserLicenseRichTextBox.Rtf = My.Resources.Resources.Alteto2010EULA
     End Sub
 
-    Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelEulaButton.Click
+    Private Sub CancelEulaButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelEulaButton.Click
         My.Settings.AltetoEULAAccepted = False
         ' An empty date means not accepted.
         My.Settings.AltetoEULAAcceptedDate = ""

@@ -163,7 +163,7 @@ Public Class AltetoMessagesWindow
         If altetoMessage Is Nothing Then Exit Sub
         Dim altetoOutlookIntegration As New OutlookHelper
         Dim contact As Outlook.ContactItem
-        Dim contactNumListBox As List(Of String)
+        Dim contactPhoneNumbers As List(Of String)
         Dim id As String = ""
 
         ' "Me" marks the user's own side. The number used is the other party's: mTo, unless mTo is
@@ -176,9 +176,9 @@ Public Class AltetoMessagesWindow
         ' The lookup uses the digits-only number from FormatPhoneNumbers.
         contact = altetoOutlookIntegration.FindContact(id)
         If Not contact Is Nothing Then
-            contactNumListBox = altetoOutlookIntegration.GetContactPhoneNumbers(contact)
+            contactPhoneNumbers = altetoOutlookIntegration.GetContactPhoneNumbers(contact)
             Dim numDialer As AltetoDialerWindow
-            numDialer = New AltetoDialerWindow(contactNumListBox, contact.FullName)
+            numDialer = New AltetoDialerWindow(contactPhoneNumbers, contact.FullName)
             numDialer.ShowDialog()
             numDialer.Dispose()
         Else
@@ -210,7 +210,7 @@ Public Class AltetoMessagesWindow
         If altetoMessage Is Nothing Then Exit Sub
         Dim altetoOutlookIntegration As New OutlookHelper
         Dim contact As Outlook.ContactItem
-        Dim contactNumListBox As List(Of String)
+        Dim contactPhoneNumbers As List(Of String)
         Dim id As String = ""
 
         If altetoMessage.mTo <> "Me" Then
@@ -220,9 +220,9 @@ Public Class AltetoMessagesWindow
         End If
         contact = altetoOutlookIntegration.FindContact(id)
         If Not contact Is Nothing Then
-            contactNumListBox = altetoOutlookIntegration.GetContactPhoneNumbers(contact)
+            contactPhoneNumbers = altetoOutlookIntegration.GetContactPhoneNumbers(contact)
             Dim numDialer As AltetoDialerWindow
-            numDialer = New AltetoDialerWindow(contactNumListBox, contact.FullName)
+            numDialer = New AltetoDialerWindow(contactPhoneNumbers, contact.FullName)
             numDialer.ShowDialog()
             numDialer.Dispose()
         Else

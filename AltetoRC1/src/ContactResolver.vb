@@ -35,7 +35,6 @@ Public Class ContactResolver
             ' already added from it stay in the list, and the loop goes on to the next recipient.
             Try
                 If item.DisplayType = Outlook.OlDisplayType.olPrivateDistList Then
-                    Dim outlookNameSpace As Outlook.NameSpace = _outlookApplication.GetNamespace("MAPI")
                     Dim member As Outlook.AddressEntry
                     For Each member In item.AddressEntry.Members
                         ' For a "MOBILE" entry the address itself is a phone number. That entry
@@ -78,21 +77,20 @@ Public Class ContactResolver
                             End If
                         Else
                             Dim newAltetoContact As New AltetoContact
-                            Dim memberAddressEntry As Outlook.AddressEntry = member
-                            If Not String.IsNullOrEmpty(memberAddressEntry.Name) Then
-                                newAltetoContact.altetoContactFullName = memberAddressEntry.Name
+                            If Not String.IsNullOrEmpty(member.Name) Then
+                                newAltetoContact.altetoContactFullName = member.Name
                             Else
                                 newAltetoContact.altetoContactFullName = "Unidentified Contact"
                             End If
 
                             ' The address string of a mobile entry is stored as both phone
                             ' numbers.
-                            If Not String.IsNullOrEmpty(memberAddressEntry.Address) Then
-                                newAltetoContact.altetoReceiveCallbackNumber = memberAddressEntry.Address
+                            If Not String.IsNullOrEmpty(member.Address) Then
+                                newAltetoContact.altetoReceiveCallbackNumber = member.Address
                             End If
 
-                            If Not String.IsNullOrEmpty(memberAddressEntry.Address) Then
-                                newAltetoContact.altetoCellPhoneNumber = memberAddressEntry.Address
+                            If Not String.IsNullOrEmpty(member.Address) Then
+                                newAltetoContact.altetoCellPhoneNumber = member.Address
                             End If
 
                             If Not IsDuplicate(newAltetoContact) Then
@@ -102,7 +100,6 @@ Public Class ContactResolver
                     Next
 
                 ElseIf item.DisplayType = Outlook.OlDisplayType.olDistList Then
-                    Dim outlookNameSpace As Outlook.NameSpace = _outlookApplication.GetNamespace("MAPI")
                     ' Members come from the Exchange directory, not from the local address book.
                     Dim distributionListMemberColection As Outlook.AddressEntries = item.AddressEntry.GetExchangeDistributionList.GetExchangeDistributionListMembers
                     For Each member As Outlook.AddressEntry In distributionListMemberColection
@@ -167,19 +164,18 @@ Public Class ContactResolver
                             End If
                         Else
                             Dim newAltetoContact As New AltetoContact
-                            Dim memberAddressEntry As Outlook.AddressEntry = member
-                            If Not String.IsNullOrEmpty(memberAddressEntry.Name) Then
-                                newAltetoContact.altetoContactFullName = memberAddressEntry.Name
+                            If Not String.IsNullOrEmpty(member.Name) Then
+                                newAltetoContact.altetoContactFullName = member.Name
                             Else
                                 newAltetoContact.altetoContactFullName = "Unidentified Contact"
                             End If
 
-                            If Not String.IsNullOrEmpty(memberAddressEntry.Address) Then
-                                newAltetoContact.altetoReceiveCallbackNumber = memberAddressEntry.Address
+                            If Not String.IsNullOrEmpty(member.Address) Then
+                                newAltetoContact.altetoReceiveCallbackNumber = member.Address
                             End If
 
-                            If Not String.IsNullOrEmpty(memberAddressEntry.Address) Then
-                                newAltetoContact.altetoCellPhoneNumber = memberAddressEntry.Address
+                            If Not String.IsNullOrEmpty(member.Address) Then
+                                newAltetoContact.altetoCellPhoneNumber = member.Address
                             End If
 
                             If Not IsDuplicate(newAltetoContact) Then
@@ -193,24 +189,24 @@ Public Class ContactResolver
                     ' A single recipient is tried first as an Exchange user and then as an Outlook
                     ' contact. If it is neither, it adds nothing.
                     If Not item.AddressEntry.GetExchangeUser Is Nothing Then
-                        Dim email As Outlook.ExchangeUser = item.AddressEntry.GetExchangeUser
+                        Dim exchangeUser As Outlook.ExchangeUser = item.AddressEntry.GetExchangeUser
                         Dim newAltetoContact As New AltetoContact
-                        If Not String.IsNullOrEmpty(email.Name) Then
-                            newAltetoContact.altetoContactFullName = email.Name
+                        If Not String.IsNullOrEmpty(exchangeUser.Name) Then
+                            newAltetoContact.altetoContactFullName = exchangeUser.Name
                         Else
                             newAltetoContact.altetoContactFullName = "Unidentified Contact"
                         End If
 
-                        If Not String.IsNullOrEmpty(email.MobileTelephoneNumber) Then
-                            newAltetoContact.altetoReceiveCallbackNumber = email.MobileTelephoneNumber
+                        If Not String.IsNullOrEmpty(exchangeUser.MobileTelephoneNumber) Then
+                            newAltetoContact.altetoReceiveCallbackNumber = exchangeUser.MobileTelephoneNumber
                         End If
 
-                        If Not String.IsNullOrEmpty(email.MobileTelephoneNumber) Then
-                            newAltetoContact.altetoCellPhoneNumber = email.MobileTelephoneNumber
+                        If Not String.IsNullOrEmpty(exchangeUser.MobileTelephoneNumber) Then
+                            newAltetoContact.altetoCellPhoneNumber = exchangeUser.MobileTelephoneNumber
                         End If
 
-                        If Not String.IsNullOrEmpty(email.PrimarySmtpAddress) Then
-                            newAltetoContact.altetoEmailAddress = email.PrimarySmtpAddress
+                        If Not String.IsNullOrEmpty(exchangeUser.PrimarySmtpAddress) Then
+                            newAltetoContact.altetoEmailAddress = exchangeUser.PrimarySmtpAddress
                         End If
 
                         If Not IsDuplicate(newAltetoContact) Then

@@ -78,10 +78,6 @@ Namespace Microsoft.Office.Interop.Outlook
 
         Public ReadOnly Property Session As [NameSpace]
 
-        Public Function GetNamespace(type As String) As [NameSpace]
-            Return Session
-        End Function
-
         Public Function CreateItem(itemType As OlItemType) As Object
             Return New ContactItem(Me)
         End Function
