@@ -592,15 +592,6 @@ namespace IxbeRel
                 wresp = webrequest.GetResponse();
                 responseUrl = wresp.ResponseUri.ToString();
             }
-            catch (Exception)
-            {
-                if (wresp != null)
-                {
-                    wresp.Close();
-                    wresp = null;
-                }
-                throw;
-            }
             finally
             {
                 if (wresp != null)
