@@ -21,6 +21,8 @@ Public Class WindowTests
         AddInFixture.SelectRows(window.BroadcastsGridControl, rows.IndexOf(schedule))
         Assert.Equal({"5553200001"}, window.RecipientsListBoxControl.Items.Cast(Of AltetoContact)().Select(Function(c) c.altetoCellPhoneNumber))
         Assert.Equal({"agenda.pdf"}, window.AttachmentsListBoxControl.Items.Cast(Of AltetoAttachment)().Select(Function(a) a.altetoFileName))
+        Assert.Equal("5553200001", window.RecipientsListBoxControl.GetItemText(window.RecipientsListBoxControl.Items(0)))
+        Assert.Equal("agenda.pdf", window.AttachmentsListBoxControl.GetItemText(window.AttachmentsListBoxControl.Items(0)))
 
         window.DeleteBroadcastBarButtonItem.PerformClick()
         Assert.DoesNotContain(schedule, AddInFixture.Rows(window.BroadcastsGridControl))

@@ -75,6 +75,18 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
         Public Property SortOrder As SortOrder
 
+        ' Keeps DisplayMember when the data source is set, Nothing included, as the window expects.
+        Public Shadows Property DataSource As Object
+            Get
+                Return MyBase.DataSource
+            End Get
+            Set(value As Object)
+                Dim member As String = DisplayMember
+                MyBase.DataSource = value
+                DisplayMember = member
+            End Set
+        End Property
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
